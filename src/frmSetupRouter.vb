@@ -34,6 +34,7 @@ Partial Public Class frmSetupRouter
     Friend WithEvents chkWanExists As CheckBox
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents cmdUpdate As ToolStripMenuItem
+    Friend WithEvents cmdMainForm As ToolStripMenuItem
     Friend WithEvents StatusStrip5 As StatusStrip
     Friend WithEvents ToolStripStatusLabel8 As ToolStripStatusLabel
     Friend WithEvents lblDownloadStatus As ToolStripStatusLabel

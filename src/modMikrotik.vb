@@ -1078,7 +1078,7 @@ Module modMikrotik
                 MyDataTable.Columns.Add(".id")
                 MyDataTable.Columns.Add("name")
                 MyDataTable.Columns.Add("user")
-                MyDataTable.Columns.Add("Comment")
+                MyDataTable.Columns.Add("comment")
                 MyDataTable.Columns.Add("connect-to")
                 MyDataTable.Columns.Add("password")
                 MyDataTable.Columns.Add("profile")
@@ -1086,7 +1086,7 @@ Module modMikrotik
                 MyDataTable.Columns.Add(".id")
                 MyDataTable.Columns.Add("name")
                 MyDataTable.Columns.Add("user")
-                MyDataTable.Columns.Add("Comment")
+                MyDataTable.Columns.Add("comment")
                 MyDataTable.Columns.Add("connect-to")
                 MyDataTable.Columns.Add("password")
                 MyDataTable.Columns.Add("profile")
@@ -1095,7 +1095,7 @@ Module modMikrotik
                 MyDataTable.Columns.Add("name")
                 MyDataTable.Columns.Add("user")
                 MyDataTable.Columns.Add("client-address")
-                MyDataTable.Columns.Add("Comment")
+                MyDataTable.Columns.Add("comment")
 
             ElseIf Mikrotik_Module = Mikrotik_Module_enum.Interface_L2tp_Server_Server Then
                 MyDataTable.Columns.Add("enabled")
@@ -1206,14 +1206,14 @@ Module modMikrotik
             ElseIf Mikrotik_Module = Mikrotik_Module_enum.users Then
                 MyDataTable.Columns.Add(".id")
                 MyDataTable.Columns.Add("group")
-                MyDataTable.Columns.Add("Name")
+                MyDataTable.Columns.Add("name")
                 MyDataTable.Columns.Add("address")
                 MyDataTable.Columns.Add("last-logged-in")
 
             ElseIf Mikrotik_Module = Mikrotik_Module_enum.dhcp_client Then
                 MyDataTable.Columns.Add(".id")
                 MyDataTable.Columns.Add("disabled")
-                MyDataTable.Columns.Add("Name")
+                MyDataTable.Columns.Add("name")
                 MyDataTable.Columns.Add("interface")
                 MyDataTable.Columns.Add("address")
                 MyDataTable.Columns.Add("gateway")
@@ -1224,16 +1224,16 @@ Module modMikrotik
             ElseIf Mikrotik_Module = Mikrotik_Module_enum.IpService Then
                 MyDataTable.Columns.Add(".id")
                 MyDataTable.Columns.Add("disabled")
-                MyDataTable.Columns.Add("Name")
-                MyDataTable.Columns.Add("Port")
-                MyDataTable.Columns.Add("Address")
-                MyDataTable.Columns.Add("Certificate")
+                MyDataTable.Columns.Add("name")
+                MyDataTable.Columns.Add("port")
+                MyDataTable.Columns.Add("address")
+                MyDataTable.Columns.Add("certificate")
                 MyDataTable.Columns.Add("tls-version")
 
             ElseIf Mikrotik_Module = Mikrotik_Module_enum.Scripts Then
                 MyDataTable.Columns.Add(".id")
                 MyDataTable.Columns.Add("disabled")
-                MyDataTable.Columns.Add("Name")
+                MyDataTable.Columns.Add("name")
                 MyDataTable.Columns.Add("owner")
                 MyDataTable.Columns.Add("policy")
                 MyDataTable.Columns.Add("dont-require-permissions")
@@ -1840,6 +1840,30 @@ Module modMikrotik
             End If
         Catch ex As Exception
             Call WriteToErrorLog(msModuleName, "ReformatIpAddress", ex.Message, Erl, "", False)
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Writes the DHCP start and stop hosts into the pool whose ranges hold the internal IP's
+    ''' prefix: 192.168.88.1 with 100 and 200 gives 192.168.88.100-192.168.88.200.
+    ''' </summary>
+    Public Function SaveIpPool(ByRef MyConnection As ITikConnection, sInternalIP As String, sStart As String, sStop As String, Optional ByRef sReturn As String = "") As Boolean
+        SaveIpPool = False
+        Try
+            Dim sPrefix As String = ReFormatIpAddress(sInternalIP, ReFormat_e.Sub_e)
+            Dim oDataTable As New DataTable
+            MikrotikToDataTable(MyConnection, oDataTable, Mikrotik_Module_enum.IpPool)
+            For Each oRow As DataRow In oDataTable.Rows
+                If oRow("ranges").ToString.Contains(sPrefix) Then
+                    Dim oPool As New IpPool_Structure
+                    oPool.id = oRow(".id").ToString
+                    oPool.ranges = sPrefix & sStart & "-" & sPrefix & sStop
+                    Return WriteToMikrotik(MyConnection, Mikrotik_Module_enum.IpPool, oPool, sReturn)
+                End If
+            Next
+        Catch ex As Exception
+            sReturn = ex.Message
+            Call WriteToErrorLog(msModuleName, "SaveIpPool", ex.Message, Erl, "", False)
         End Try
     End Function
 

@@ -74,6 +74,12 @@ Module modProgram
         Catch ex As Exception
         End Try
     End Sub
+    Public Sub MouseWait(MyForm As Form)
+        MyForm.Cursor = Cursors.WaitCursor
+    End Sub
+    Public Sub MouseGo(MyForm As Form)
+        MyForm.Cursor = Cursors.Default
+    End Sub
     Public Function ResetNic(sName As String) As Boolean
         Dim bReturn As Boolean = False
         Try
