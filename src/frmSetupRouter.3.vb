@@ -13,6 +13,13 @@ Partial Public Class frmSetupRouter
     Inherits System.Windows.Forms.Form
 
     Public Function SetStatus(ByVal sText As String, Optional cBackColor As Color = Nothing) As Boolean
+        Return SetStatus(Me, lblStatus, sText, cBackColor)
+    End Function
+
+    ''' <summary>
+    ''' Shared with frmMainForm, which passes its own status label.
+    ''' </summary>
+    Public Shared Function SetStatus(MyForm As Form, lblStatus As ToolStripStatusLabel, ByVal sText As String, Optional cBackColor As Color = Nothing) As Boolean
         SetStatus = False
         Try
             lblStatus.Text = sText
@@ -26,41 +33,50 @@ Partial Public Class frmSetupRouter
             lblStatus.Invalidate()
             ' Repaints at once so the text shows before the long synchronous router call that
             ' usually follows.
-            Me.Refresh()
+            MyForm.Refresh()
             SetStatus = True
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "SetStatus", ex.Message, Erl, "", False)
+            WriteToErrorLog(MyForm.GetType.Name, "SetStatus", ex.Message, Erl, "", False)
         End Try
     End Function
 
-    Private Sub GetResourcesInOtherThread()
+    Private Shared Sub GetResourcesInOtherThread(MyConnection As ITikConnection, ByRef oResourcesList As Object)
         Try
             ' Runs off the UI thread, so it must not touch controls. Exceptions are swallowed
             ' because an unhandled exception on a worker thread ends the process. After a failed
-            ' load moResourcesList keeps its previous contents, so the earlier values are shown
+            ' load oResourcesList keeps its previous contents, so the earlier values are shown
             ' again.
-            moResourcesList = moConnection.LoadAll(Of SystemResource)()
+            oResourcesList = MyConnection.LoadAll(Of SystemResource)()
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub ReadResources()
+    ''' <summary>
+    ''' Shared with frmMainForm: loads the router's resources into oResourcesList (the calling
+    ''' form's own list) and shows them in the controls passed.
+    ''' </summary>
+    Public Shared Sub ReadResources(MyForm As Object, MyConnection As ITikConnection, ByRef oResourcesList As Object, TimerResources As System.Windows.Forms.Timer,
+                                    txtUpTime As TextBox, txtFreeMemory As TextBox, txtTotalMemory As TextBox, ProgressBarFreeMemory As ProgressBar,
+                                    txtCpu As TextBox, txtCpuFrequency As TextBox, txtCpuLoad As TextBox, txtFreeHDD As TextBox, txtTotalHDD As TextBox,
+                                    ProgressBarCPU As ProgressBar, txtBoardName As TextBox, txtVersion As TextBox, txtArchitecture As TextBox)
         Try
-            If moConnection.IsOpened Then
+            If MyConnection.IsOpened Then
                 ' The timer is stopped because DoEvents below would let another Tick call this
                 ' method again while the load is still running. Finally turns it back on.
                 TimerResources.Enabled = False
 
                 ' The load runs on a worker thread while this loop pumps messages, so the form
                 ' keeps repainting. Other button handlers can also run during the wait.
-                Dim oThread As System.Threading.Thread = New System.Threading.Thread(AddressOf GetResourcesInOtherThread)
+                Dim oList As Object = oResourcesList
+                Dim oThread As System.Threading.Thread = New System.Threading.Thread(Sub() GetResourcesInOtherThread(MyConnection, oList))
                 oThread.Start()
                 Do While oThread.IsAlive
                     My.Application.DoEvents()
                 Loop
+                oResourcesList = oList
 
-                For Each oResource As SystemResource In moResourcesList
+                For Each oResource As SystemResource In oResourcesList
                     txtUpTime.Text = oResource.Uptime.ToString
                     txtFreeMemory.Text = FormatNumber(oResource.FreeMemory / 1024 / 1024, 1) & "Mb"
                     txtTotalMemory.Text = FormatNumber(oResource.TotalMemory / 1024 / 1024, 1) & "Mb"
@@ -80,6 +96,19 @@ Partial Public Class frmSetupRouter
                     txtVersion.Text = oResource.Version
                     txtArchitecture.Text = oResource.ArchitectureName
                 Next
+            End If
+        Catch ex As Exception
+            WriteToErrorLog(MyForm.GetType.Name, "ReadResources", ex.Message, Erl, "", False)
+        Finally
+            TimerResources.Enabled = True
+        End Try
+    End Sub
+
+    Private Sub ReadResources()
+        Try
+            If moConnection.IsOpened Then
+                ReadResources(Me, moConnection, moResourcesList, TimerResources, txtUpTime, txtFreeMemory, txtTotalMemory, ProgressBarFreeMemory,
+                              txtCpu, txtCpuFrequency, txtCpuLoad, txtFreeHDD, txtTotalHDD, ProgressBarCPU, txtBoardName, txtVersion, txtArchitecture)
 
                 'Get data for clock
                 Dim oDataTable As New DataTable
@@ -179,7 +208,7 @@ Partial Public Class frmSetupRouter
         Label_UpdateGoodPlaces.BackColor = Color.LightGray
         Label_IP_Services.BackColor = Color.LightGray
         Label_ZaldatiaUser.BackColor = Color.LightGray
-        Label_EnableVPN.BackColor = Color.LightGray
+        Label_Block_DNS_Request_From_WAN.BackColor = Color.LightGray
 
         txtInternal_IP.BackColor = SystemColors.Control
 
@@ -193,15 +222,22 @@ Partial Public Class frmSetupRouter
     End Sub
 
     Private Sub IdentityRead()
+        IdentityRead(Me, moConnection, txtIdentity)
+    End Sub
+
+    ''' <summary>
+    ''' Shared with frmMainForm, which passes its own connection and box.
+    ''' </summary>
+    Public Shared Sub IdentityRead(MyForm As Object, MyConnection As ITikConnection, txtIdentity As TextBox)
         Try
-            SetStatus("Reading Indentity...", Color.Yellow)
+            MyForm.SetStatus("Reading Indentity...", Color.Yellow)
             Dim oDataTable As New DataTable
-            MikrotikToDataTable(moConnection, oDataTable, Mikrotik_Module_enum.Identity)
+            MikrotikToDataTable(MyConnection, oDataTable, Mikrotik_Module_enum.Identity)
             If oDataTable.Rows.Count > 0 Then
                 txtIdentity.Text = oDataTable.Rows(0)(0).ToString
             End If
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "IdentityRead", ex.Message, Erl, "", False)
+            WriteToErrorLog(MyForm.GetType.Name, "IdentityRead", ex.Message, Erl, "", False)
         End Try
     End Sub
 
@@ -218,15 +254,22 @@ Partial Public Class frmSetupRouter
     End Sub
 
     Private Function SaveIdentity() As Boolean
+        Return SaveIdentity(Me, moConnection, txtIdentity)
+    End Function
+
+    ''' <summary>
+    ''' Shared with frmMainForm, which passes its own connection and box.
+    ''' </summary>
+    Public Shared Function SaveIdentity(MyForm As Object, MyConnection As ITikConnection, txtIdentity As TextBox) As Boolean
         SaveIdentity = False
         Try
             Dim sErr As String = ""
-            If SetIdentity(moConnection, txtIdentity.Text, sErr) Then
+            If SetIdentity(MyConnection, txtIdentity.Text, sErr) Then
             Else
                 MsgBox(sErr)
             End If
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "SaveIdentity", ex.Message, Erl, "", True)
+            WriteToErrorLog(MyForm.GetType.Name, "SaveIdentity", ex.Message, Erl, "", True)
         End Try
     End Function
 
@@ -259,17 +302,32 @@ Partial Public Class frmSetupRouter
     End Sub
 
 
+    ''' <summary>
+    ''' Shared with frmMainForm: shows the router's public address in txtInternet_IP and returns
+    ''' the /ip/cloud table read, so that this form can show the rest of it.
+    ''' </summary>
+    Public Shared Function InternetRead(MyForm As Object, MyConnection As ITikConnection, txtInternet_IP As TextBox) As DataTable
+        Dim oDataTable As New DataTable
+        Try
+            MyForm.SetStatus("Reading Internet...", Color.Yellow)
+            ' Cleared first so an empty cloud reply does not leave the previous router's address.
+            txtInternet_IP.Text = ""
+
+            MikrotikToDataTable(MyConnection, oDataTable, Mikrotik_Module_enum.Cloud)
+            If oDataTable.Rows.Count > 0 Then
+                txtInternet_IP.Text = oDataTable.Rows(0)("public-address").ToString
+            End If
+        Catch ex As Exception
+            WriteToErrorLog(MyForm.GetType.Name, "InternetRead", ex.Message, Erl, "", False)
+        End Try
+        Return oDataTable
+    End Function
+
     Private Sub InternetRead()
         Try
             IP_Cloud_Check()
-            SetStatus("Reading Internet...", Color.Yellow)
-            ' Cleared first so an empty cloud reply does not leave the previous router's address.
-            txtInternet_IP.Text = ""
-            Dim oDataTable As New DataTable
-
-            MikrotikToDataTable(moConnection, oDataTable, Mikrotik_Module_enum.Cloud)
+            Dim oDataTable As DataTable = InternetRead(Me, moConnection, txtInternet_IP)
             If oDataTable.Rows.Count > 0 Then
-                txtInternet_IP.Text = oDataTable.Rows(0)("public-address").ToString
                 txtCloudName.Text = oDataTable.Rows(0)("dns-name").ToString
                 txtCloudEnabled.Text = oDataTable.Rows(0)("ddns-enabled").ToString
                 lblCloudStatus.Text = oDataTable.Rows(0)("status").ToString
@@ -305,12 +363,19 @@ Partial Public Class frmSetupRouter
     End Sub
 
     Private Function NetworkRead_Click() As Boolean
+        Return NetworkRead_Click(Me, moConnection, txtInternal_IP)
+    End Function
+
+    ''' <summary>
+    ''' Shared with frmMainForm, which passes its own connection and box.
+    ''' </summary>
+    Public Shared Function NetworkRead_Click(MyForm As Object, MyConnection As ITikConnection, txtInternal_IP As TextBox) As Boolean
         NetworkRead_Click = False
         Try
-            If moConnection.IsOpened Then
-                SetStatus("Reading Internal Network...", Color.Yellow)
+            If MyConnection.IsOpened Then
+                MyForm.SetStatus("Reading Internal Network...", Color.Yellow)
                 Dim oDataTable As New DataTable
-                MikrotikToDataTable(moConnection, oDataTable, Mikrotik_Module_enum.IP_Addresses)
+                MikrotikToDataTable(MyConnection, oDataTable, Mikrotik_Module_enum.IP_Addresses)
                 If oDataTable.Rows.Count > 0 Then
                     For Each oRow As DataRow In oDataTable.Rows
                         ' Only the first address on an interface whose name contains "bridge" is
@@ -334,20 +399,27 @@ Partial Public Class frmSetupRouter
                 txtInternal_IP.BackColor = SystemColors.Control
             End If
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "NetworkRead_Click", ex.Message, Erl, "", False)
+            WriteToErrorLog(MyForm.GetType.Name, "NetworkRead_Click", ex.Message, Erl, "", False)
         End Try
     End Function
 
     Private Sub ReadIpPool()
+        ReadIpPool(Me, moConnection, txtInternal_IP, txtDhcpStart, txtDhcpStop)
+    End Sub
+
+    ''' <summary>
+    ''' Shared with frmMainForm, which passes its own connection and boxes.
+    ''' </summary>
+    Public Shared Sub ReadIpPool(MyForm As Object, MyConnection As ITikConnection, txtInternal_IP As TextBox, txtDhcpStart As TextBox, txtDhcpStop As TextBox)
         Try
-            SetStatus("Reading DHCP...", Color.Yellow)
+            MyForm.SetStatus("Reading DHCP...", Color.Yellow)
             Dim pos As Integer = InStr(txtInternal_IP.Text, ".")
             pos = InStr(pos + 1, txtInternal_IP.Text, ".")
             pos = InStr(pos + 1, txtInternal_IP.Text, ".")
             Dim sIpPool As String = txtInternal_IP.Text.Substring(0, pos)
 
             Dim oDataTable As Object = New DataTable
-            MikrotikToDataTable(moConnection, oDataTable, Mikrotik_Module_enum.IpPool)
+            MikrotikToDataTable(MyConnection, oDataTable, Mikrotik_Module_enum.IpPool)
             If oDataTable.Rows.Count > 0 Then
                 For Each oRow As DataRow In oDataTable.Rows
                     Dim sRangeIp As String = oRow("ranges").ToString
@@ -376,7 +448,7 @@ Partial Public Class frmSetupRouter
                 Next
             End If
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "ReadIpPool", ex.Message, Erl, "", False)
+            WriteToErrorLog(MyForm.GetType.Name, "ReadIpPool", ex.Message, Erl, "", False)
         End Try
     End Sub
 

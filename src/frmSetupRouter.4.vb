@@ -375,7 +375,7 @@ Partial Public Class frmSetupRouter
 
             ' Only the constructor is called. The object is not used afterwards, and the form
             ' closes as soon as the call returns.
-            Dim Dl As New Downloader_class("https://updates.example/zips/Tools/ZendeRel/ZendeRel_Install.exe", sDownloadDestination, ProgressBarDownload, lblDownloadStatus, True, True, False)
+            Dim Dl As New Downloader_class(GetSetting(My.Application.Info.AssemblyName, "Setting", "UpdateUrl", "https://updates.example/zips/Tools/ZendeRel/ZendeRel_Install.exe"), sDownloadDestination, ProgressBarDownload, lblDownloadStatus, True, True, False)
             Dl = Nothing
 
             Close()

@@ -346,7 +346,7 @@ Module modMikrotik
 
                 Case Script_enum.MoveBlockDnsRequestFromWAN
                     sReturn = ""
-                    sReturn &= "ip interface list move [find where comment=""Block DNS Request From WAN""] 1" & vbCrLf
+                    sReturn &= "ip firewall filter move [find where comment=""Block DNS Request From WAN""] 1" & vbCrLf
 
             End Select
 

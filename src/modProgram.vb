@@ -112,7 +112,7 @@ Module modProgram
         End Try
         Return dReturn
     End Function
-    Public Function ConfirmDeletion(Optional sMessage As String = "Are you sure you want TypeOf delete?") As Boolean
+    Public Function ConfirmDeletion(Optional sMessage As String = "Are you sure you want to delete?") As Boolean
         Dim bReturn As Boolean = False
         Try
             ' Any answer other than Yes, or an error, returns False.

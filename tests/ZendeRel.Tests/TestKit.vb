@@ -58,7 +58,8 @@ Public Module TestKit
     Public Sub WhenDialogShows(Of T As Form)(oAction As Action(Of T))
         moDialogActions.Add(Function(oForm As Form)
                                 If TypeOf oForm Is T AndAlso oForm.Visible Then
-                                    oAction(CType(oForm, T))
+                                    ' Run after this tick, so dialogs the action opens are answered too.
+                                    oForm.BeginInvoke(oAction, CType(oForm, T))
                                     Return True
                                 End If
                                 Return False
@@ -84,7 +85,7 @@ Public Module TestKit
                 Dim oText = oForm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 DialogTexts.Add(If(oText Is Nothing, oForm.Text, CStr(oText.GetValue(oForm))))
                 oForm.DialogResult = CType(DialogAnswer, DialogResult)
-            ElseIf sType = "VBInputBox" Then
+            ElseIf sType = "VBInputBox" OrElse oForm.GetType Is GetType(Form) Then
                 DialogTexts.Add(String.Join(" ", oForm.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                 If InputAnswer Is Nothing Then
                     oForm.Close()
