@@ -122,7 +122,7 @@ Partial Public Class frmMainForm
             moConnection = ConnectionFactory.CreateConnection(TikConnectionType.Api_v2)
             If ConnectToRouter(moConnection, txtHost.Text, txtUser.Text, txtPassword.Text, sErr) Then
                 frmSetupRouter.IdentityRead(Me, moConnection, txtIdentity)
-                frmSetupRouter.InternetRead(Me, moConnection, txtInternet_IP)
+                InternetRead()
                 NetworkRead()
                 ReadResources()
                 SetStatus("Connected", Color.LightGreen)
@@ -167,8 +167,13 @@ Partial Public Class frmMainForm
     End Sub
 
     Private Sub cmdInternetRead_Click(sender As Object, e As EventArgs) Handles cmdInternetRead.Click
-        frmSetupRouter.InternetRead(Me, moConnection, txtInternet_IP)
+        InternetRead()
         SetStatus("Done")
+    End Sub
+
+    Private Sub InternetRead()
+        frmSetupRouter.InternetRead(Me, moConnection, txtInternet_IP)
+        frmSetupRouter.ReadWanRoute(moConnection, txtInternet_Interface, txtInternet_Gate)
     End Sub
 
     ''' <summary>

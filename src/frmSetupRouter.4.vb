@@ -1,3 +1,5 @@
+Imports tik4net
+
 Partial Public Class frmSetupRouter
     Inherits System.Windows.Forms.Form
 
@@ -272,15 +274,12 @@ Partial Public Class frmSetupRouter
     End Sub
 
     ''' <summary>
-    ''' Always returns False, because bReturn is never set.
+    ''' Shows the default route's interface and gateway; shared with frmMainForm.
     ''' </summary>
-    Public Function GetWanInterface() As Boolean
-        Dim bReturn As Boolean = False
+    Public Shared Sub ReadWanRoute(MyConnection As ITikConnection, txtInternet_Interface As TextBox, txtInternet_Gate As TextBox)
         Try
-            SetStatus("Reading WAN Interface...", Color.Yellow)
-
             Dim dtRouterRoutes As New DataTable
-            MikrotikToDataTable(moConnection, dtRouterRoutes, Mikrotik_Module_enum.Routes)
+            MikrotikToDataTable(MyConnection, dtRouterRoutes, Mikrotik_Module_enum.Routes)
             For Each row As DataRow In dtRouterRoutes.Rows
                 If row("dst-address") Is Nothing Then
                 Else
@@ -294,6 +293,20 @@ Partial Public Class frmSetupRouter
                     End If
                 End If
             Next
+        Catch ex As Exception
+            WriteToErrorLog("frmSetupRouter", "ReadWanRoute", ex.Message, Erl, "", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Always returns False, because bReturn is never set.
+    ''' </summary>
+    Public Function GetWanInterface() As Boolean
+        Dim bReturn As Boolean = False
+        Try
+            SetStatus("Reading WAN Interface...", Color.Yellow)
+
+            ReadWanRoute(moConnection, txtInternet_Interface, txtInternet_Gate)
 
             Dim mdTableInterface As New DataTable
             MikrotikToDataTable(moConnection, mdTableInterface, Mikrotik_Module_enum.interface_list)

@@ -59,6 +59,8 @@ Public Class MainFormTests
         Using oRouter = RouterStandIn.Start()
             Dim m = ConnectMainForm()
             Assert.Equal("203.0.113.7", m.txtInternet_IP.Text)
+            Assert.Equal("ether1", m.txtInternet_Interface.Text)
+            Assert.Equal("203.0.113.1", m.txtInternet_Gate.Text)
             Assert.Equal("192.168.88.1", m.txtInternal_IP.Text)
             Assert.Equal(Color.LightPink, m.txtInternal_IP.BackColor)
             Assert.Equal("10", m.txtDhcpStart.Text)
