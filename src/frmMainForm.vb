@@ -126,6 +126,7 @@ Partial Public Class frmMainForm
                 NetworkRead()
                 ReadResources()
                 SetStatus("Connected", Color.LightGreen)
+                cmdDisConnect.Enabled = True
             Else
                 SetStatus(sErr, Color.LightPink)
             End If
@@ -147,6 +148,7 @@ Partial Public Class frmMainForm
 
     Private Sub ClearControls()
         Try
+            cmdDisConnect.Enabled = False
             ' Every box of the router's information, read again on the next connect.
             For Each oControl As Control In GroupBoxInfo.Controls
                 If TypeOf oControl Is TextBox Then oControl.Text = ""

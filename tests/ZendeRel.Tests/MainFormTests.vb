@@ -41,14 +41,17 @@ Public Class MainFormTests
             Assert.True(m.Visible)
             Assert.Contains("invalid user name or password", m.ToolStripStatusLabel6.Text)
             Assert.Equal("", m.txtIdentity.Text)
+            Assert.False(m.cmdDisConnect.Enabled)
 
             m.txtPassword.Text = ""
             ClickOn(m.cmdConnect)
             Assert.Equal("Connected", m.ToolStripStatusLabel6.Text)
             Assert.Equal("MikroTik", m.txtIdentity.Text)
+            Assert.True(m.cmdDisConnect.Enabled)
 
             ClickOn(m.cmdDisConnect)
             Assert.Equal("", m.txtIdentity.Text)
+            Assert.False(m.cmdDisConnect.Enabled)
             ClickOn(m.cmdIdentityRead)
             Assert.Equal("", m.txtIdentity.Text)
         End Using

@@ -102,9 +102,10 @@ Public Module TestKit
     End Sub
 
     ''' <summary>
-    ''' Raises the Click of a control or a menu/tool strip item, as a user's click does.
+    ''' Raises the Click of a control or a menu/tool strip item, as a user's click does; a disabled one fails the test.
     ''' </summary>
     Public Sub ClickOn(oItem As Object)
+        Assert.True(oItem.Enabled, oItem.Name & " is disabled")
         oItem.GetType.GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(oItem, {EventArgs.Empty})
         Application.DoEvents()
     End Sub
