@@ -117,7 +117,7 @@ Partial Public Class frmMainForm
             SetStatus("Connecting...", Color.Yellow)
             ClearControls()
             Dim sErr As String = ""
-            ' A new connection does not close the one it replaces.
+            ' Close the connection this one replaces.
             If moConnection IsNot Nothing Then moConnection.Close()
             moConnection = ConnectionFactory.CreateConnection(TikConnectionType.Api_v2)
             If ConnectToRouter(moConnection, txtHost.Text, txtUser.Text, txtPassword.Text, sErr) Then

@@ -215,21 +215,21 @@ Partial Public Class frmSetupRouter
     End Function
 
     ''' <summary>
-    ''' Adds, in order, the rules the router lacks. False with the router's message in sErr when it
-    ''' refuses one.
+    ''' Adds to the module, in order, the entries the router lacks (filter rules, mangle rules,
+    ''' queues). False with the router's message in sErr when it refuses one.
     ''' </summary>
-    Private Function AddFirewallFilters(oRules As Ip_Firewall_Filter_Sctructure(), bHave As Boolean(), ByRef sErr As String) As Boolean
-        AddFirewallFilters = False
+    Private Function AddMissingEntries(Of T)(WhatModule As Mikrotik_Module_enum, oEntries As T(), bHave As Boolean(), ByRef sErr As String) As Boolean
+        AddMissingEntries = False
         Try
-            For i As Integer = 0 To oRules.Length - 1
+            For i As Integer = 0 To oEntries.Length - 1
                 If bHave(i) = False Then
-                    If InsertOrUpdateIpFirewallFilterEntry(moConnection, oRules(i), sErr) = False Then Return False
+                    If WriteToMikrotik(moConnection, WhatModule, oEntries(i), sErr) = False Then Return False
                 End If
             Next
             Return True
         Catch ex As Exception
             sErr = ex.Message
-            WriteToErrorLog(msModuleName, "AddFirewallFilters", ex.Message, Erl, "", False)
+            WriteToErrorLog(msModuleName, "AddMissingEntries", ex.Message, Erl, "", False)
         End Try
     End Function
 
@@ -270,7 +270,7 @@ Partial Public Class frmSetupRouter
                                       bFirewallFilterDropNotFromLAN, bFirewallFilterAcceptInIpSec, bFirewallFilterAcceotOutIpSec, bFirewallFilterFastTrack,
                                       bFirewallFilterAcceptEstablished, bFirewallFilterDropForwardInvalid, bFirewallFilterDropWanNotDstNat}
             Dim sErr As String = ""
-            If AddFirewallFilters(FirewallFilterRules(), bHave, sErr) = False Then MsgBox(sErr)
+            If AddMissingEntries(Mikrotik_Module_enum.IP_Firewall_Filter, FirewallFilterRules(), bHave, sErr) = False Then MsgBox(sErr)
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "FirewallRules_Set", ex.Message, Erl, "", False)
         End Try
@@ -292,7 +292,7 @@ Partial Public Class frmSetupRouter
             SetStatus("Setting Block DNS Request From WAN...", Color.Yellow)
             Dim sErr As String = ""
             ' The rule is added at the end of the filter; the move script puts it near the top.
-            If AddFirewallFilters(BlockDnsFilterRules(), FirewallFiltersFound(BlockDnsFilterRules()), sErr) AndAlso SetProgramScript(moConnection, Script_enum.MoveBlockDnsRequestFromWAN, sErr) Then
+            If AddMissingEntries(Mikrotik_Module_enum.IP_Firewall_Filter, BlockDnsFilterRules(), FirewallFiltersFound(BlockDnsFilterRules()), sErr) AndAlso SetProgramScript(moConnection, Script_enum.MoveBlockDnsRequestFromWAN, sErr) Then
                 RunScriptRow(Script_enum.MoveBlockDnsRequestFromWAN)
             Else
                 MsgBox(sErr)
@@ -326,7 +326,7 @@ Partial Public Class frmSetupRouter
             Dim sErr As String = ""
             Dim X As New Interface_L2tp_Server_Server_Structure
             X.enabled = "yes"
-            If WriteToMikrotik(moConnection, Mikrotik_Module_enum.Interface_L2tp_Server_Server, X, sErr, UseIDField:=False) AndAlso AddFirewallFilters(VpnFilterRules(), FirewallFiltersFound(VpnFilterRules()), sErr) Then
+            If WriteToMikrotik(moConnection, Mikrotik_Module_enum.Interface_L2tp_Server_Server, X, sErr, UseIDField:=False) AndAlso AddMissingEntries(Mikrotik_Module_enum.IP_Firewall_Filter, VpnFilterRules(), FirewallFiltersFound(VpnFilterRules()), sErr) Then
             Else
                 MsgBox(sErr)
             End If
@@ -475,18 +475,13 @@ Partial Public Class frmSetupRouter
         Try
             SetStatus("Setting QOS...", Color.Yellow)
             Dim sErr As String = ""
-            Dim bOK As Boolean = True
             Dim oRules() As Ip_Firewall_Mangle_Structure = QosMangleRules()
-            Dim bHave() As Boolean = EntriesFound(Mikrotik_Module_enum.IP_Firewall_Mangle, "comment", oRules.Select(Function(oRule) oRule.comment).ToArray)
-            For i As Integer = 0 To oRules.Length - 1
-                If bOK And bHave(i) = False Then bOK = WriteToMikrotik(moConnection, Mikrotik_Module_enum.IP_Firewall_Mangle, oRules(i), sErr)
-            Next
             Dim oQueues() As Queue_Tree_Structure = QosQueues()
-            bHave = EntriesFound(Mikrotik_Module_enum.Queue_Tree, "name", oQueues.Select(Function(oQueue) oQueue.name).ToArray)
-            For i As Integer = 0 To oQueues.Length - 1
-                If bOK And bHave(i) = False Then bOK = WriteToMikrotik(moConnection, Mikrotik_Module_enum.Queue_Tree, oQueues(i), sErr)
-            Next
-            If bOK = False Then MsgBox(sErr)
+            If AddMissingEntries(Mikrotik_Module_enum.IP_Firewall_Mangle, oRules, EntriesFound(Mikrotik_Module_enum.IP_Firewall_Mangle, "comment", oRules.Select(Function(oRule) oRule.comment).ToArray), sErr) AndAlso
+               AddMissingEntries(Mikrotik_Module_enum.Queue_Tree, oQueues, EntriesFound(Mikrotik_Module_enum.Queue_Tree, "name", oQueues.Select(Function(oQueue) oQueue.name).ToArray), sErr) Then
+            Else
+                MsgBox(sErr)
+            End If
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "QOS_Set", ex.Message, Erl, "", False)
         End Try

@@ -250,7 +250,7 @@ Partial Public Class frmSetupRouter
             SetStatus("Making RDP Places Firewall Filter...", Color.Yellow)
             Dim sErr As String = ""
             ' The rules are added at the end of the filter; the move script puts them near the top.
-            If AddFirewallFilters(RdpPlacesFilterRules(), FirewallFiltersFound(RdpPlacesFilterRules()), sErr) AndAlso SetProgramScript(moConnection, Script_enum.MoveIpFirewallFilters_BadPlaces, sErr) Then
+            If AddMissingEntries(Mikrotik_Module_enum.IP_Firewall_Filter, RdpPlacesFilterRules(), FirewallFiltersFound(RdpPlacesFilterRules()), sErr) AndAlso SetProgramScript(moConnection, Script_enum.MoveIpFirewallFilters_BadPlaces, sErr) Then
                 RunScriptRow(Script_enum.MoveIpFirewallFilters_BadPlaces)
             Else
                 MsgBox(sErr)
