@@ -110,6 +110,7 @@ Public Class frmChangeIpAddress
                 Dim MyIPs As Object
                 If ReturnIPs(MyKey, MyIP, MyIPs) = True Then
                 End If
+                If MyKey IsNot Nothing Then MyKey.Close()
 
                 '---------------Try to find nic-------------------------------
 
@@ -220,7 +221,7 @@ Public Class frmChangeIpAddress
                 If aTable.Rows.Count > 0 Then
                     For Each drW As DataRow In aTable.Rows
                         Dim sAddress As String = drW("address").ToString
-                        If sAddress.Contains(txtOldInternal_IP.Text) Then
+                        If sAddress.StartsWith(txtOldInternal_IP.Text & "/") Then
                             txtIp_Address_Id.Text = drW(".id").ToString
                             ' This box shows the interface the address is on, not the address.
                             txtIp_Address.Text = drW("interface").ToString
@@ -278,7 +279,7 @@ Public Class frmChangeIpAddress
                 For Each drW As DataRow In aTable.Rows
                     Dim sText As String = drW("gateway").ToString
 
-                    If sText.Contains(txtOldInternal_IP.Text) Then
+                    If sText.Split(","c).Contains(txtOldInternal_IP.Text) Then
 
                         txtDhcp_Network_Id.Text = drW(".id").ToString
                         txtDhcp_Network.Text = drW("address").ToString
@@ -317,14 +318,14 @@ Public Class frmChangeIpAddress
             Dim sOldSubnet As String = txtOldInternal_IP.Text.Substring(0, iIndex) & "0"
             Dim sOldPart As String = txtOldInternal_IP.Text.Substring(0, iIndex)
             Dim sOldDhcp As String = txtOldInternal_IP.Text.Substring(0, iIndex) & "0/24"
-            Dim sOldAddressSubnet As String = txtOldInternal_IP.Text.Substring(0, iIndex) & "1/24"
+            Dim sOldAddressSubnet As String = sOldIP & "/24"
             'New
             Dim sNewIP As String = txtNewInternal_IP.Text
             Dim iIndex2 As Integer = InStrRev(txtNewInternal_IP.Text, ".")
             Dim sNewSubnet As String = txtNewInternal_IP.Text.Substring(0, iIndex2) & "0"
             Dim sNewPart As String = txtNewInternal_IP.Text.Substring(0, iIndex2)
             Dim sNewDhcp As String = txtNewInternal_IP.Text.Substring(0, iIndex2) & "0/24"
-            Dim sNewAddressSubnet As String = txtNewInternal_IP.Text.Substring(0, iIndex2) & "1/24"
+            Dim sNewAddressSubnet As String = sNewIP & "/24"
 
             '------------------------------------------------------------------------------------------------------------
             Dim oDhcp_Network As New Ip_DhcpServer_Network_Structure
@@ -350,6 +351,7 @@ Public Class frmChangeIpAddress
                 If WriteToMikrotik(moConnection, Mikrotik_Module_Enum.IpPool, oPool, sRemark, True) Then
                     bIsOk = True
                 Else
+                    bIsOk = False
                     MsgBox(sRemark)
 
                 End If
@@ -358,13 +360,12 @@ Public Class frmChangeIpAddress
             End If
 
             'Address needs to go last
-            bIsOk = True
             If bIsOk Then
                 sRemark = ""
                 Dim oScript As New Script_Structure
                 oScript.name = "ChangeIpAddress"
-                ' The router entry is found only if it is exactly the old prefix with ".1/24". The
-                ' new address is always the new prefix with ".1/24".
+                ' The router entry is found as the old address with "/24", and it becomes the typed
+                ' address with "/24".
                 oScript.source = "/ip address set address=" & sNewAddressSubnet & " [find address=""" & sOldAddressSubnet & """]" & vbCrLf
                 ' The script deletes itself after running, so no copy of it stays on the router.
                 oScript.source = oScript.source & "/system script remove [/system script find name=ChangeIpAddress] " & vbCrLf

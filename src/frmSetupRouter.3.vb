@@ -62,18 +62,15 @@ Partial Public Class frmSetupRouter
                                     ProgressBarCPU As ProgressBar, txtBoardName As TextBox, txtVersion As TextBox, txtArchitecture As TextBox)
         Try
             If MyConnection.IsOpened Then
-                ' The timer is stopped because DoEvents below would let another Tick call this
-                ' method again while the load is still running. Finally turns it back on.
+                ' The timer is stopped while the load runs. Finally turns it back on.
                 TimerResources.Enabled = False
 
-                ' The load runs on a worker thread while this loop pumps messages, so the form
-                ' keeps repainting. Other button handlers can also run during the wait.
+                ' The load runs on a worker thread and is waited for without pumping messages, so
+                ' no click or timer can use or close the same connection during it.
                 Dim oList As Object = oResourcesList
                 Dim oThread As System.Threading.Thread = New System.Threading.Thread(Sub() GetResourcesInOtherThread(MyConnection, oList))
                 oThread.Start()
-                Do While oThread.IsAlive
-                    My.Application.DoEvents()
-                Loop
+                oThread.Join()
                 oResourcesList = oList
 
                 For Each oResource As SystemResource In oResourcesList
@@ -116,21 +113,16 @@ Partial Public Class frmSetupRouter
                     Dim dtCurDate As Date = Now
                     Dim dMikrotikDate As Date = oDataTable.Rows(0)("date")
                     Dim dMikrotikTime As Date = oDataTable.Rows(0)("time")
-                    Dim bDST_active As Boolean = oDataTable.Rows(0)("dst-active")
                     Dim sGMTOffset As String = oDataTable.Rows(0)("gmt-offset")
-                    ' Takes the whole hours before the colon, e.g. "-05:00" gives "-05" and then
-                    ' -5. Without a colon the substring length is -1, which throws and is logged
-                    ' by the Catch below.
-                    Dim iMikrotik_Offset As Integer = MakeZeroIfNull(sGMTOffset.Substring(0, InStr(sGMTOffset, ":") - 1), "")
+                    ' The offset in minutes, e.g. "-05:30" gives -330. The router's gmt-offset
+                    ' already holds the daylight saving hour while dst-active is on.
+                    Dim iMikrotik_Offset As Integer = CInt(TimeSpan.Parse(sGMTOffset.TrimStart("+"c)).TotalMinutes)
                     ' Flips the sign so that adding the offset to router local time gives UTC.
                     If iMikrotik_Offset < 0 Then
                         iMikrotik_Offset = Math.Abs(iMikrotik_Offset)
-                        If bDST_active = True Then
-                            iMikrotik_Offset = iMikrotik_Offset + 1
-                        End If
                     Else
                         If iMikrotik_Offset > 0 Then
-                            ' x - x - x is -x, e.g. 2 becomes -2.
+                            ' x - x - x is -x, e.g. 120 becomes -120.
                             iMikrotik_Offset = iMikrotik_Offset - iMikrotik_Offset - iMikrotik_Offset
                         End If
                     End If
@@ -141,8 +133,8 @@ Partial Public Class frmSetupRouter
                     Dim dMikrotikCurDate As Date = dMikrotikDate & " " & dMikrotikTime
                     lblTimeOnMikrotik.Text = Format(dMikrotikCurDate, "yyyy-MM-dd HH:mm:ss")
                     ' Example: the router shows 10:00 with gmt-offset "-05:00", so the offset
-                    ' becomes +5 and the result is 15:00 UTC.
-                    Dim dMikrotikDateWithOffset As DateTime = DateAdd(DateInterval.Hour, iMikrotik_Offset, dMikrotikCurDate)
+                    ' becomes +300 minutes and the result is 15:00 UTC.
+                    Dim dMikrotikDateWithOffset As DateTime = DateAdd(DateInterval.Minute, iMikrotik_Offset, dMikrotikCurDate)
                     Dim dtDateUTC As Date = Now.ToUniversalTime()
                     ' Router time converted to UTC must be within 5 minutes either way of this
                     ' PC's UTC clock to show green; a difference of exactly 5 still counts as

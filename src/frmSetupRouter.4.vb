@@ -185,9 +185,9 @@ Partial Public Class frmSetupRouter
                     Dim sStartOfIp As String = olItem_rdp.SubItems(1).Text
                     sStartOfIp = sStartOfIp.Substring(0, InStrRev(sStartOfIp, "."))
                     Dim sServerIP As String = olItem_Server.SubItems(3).Text
-                    ' Contains matches the prefix anywhere in the server address. When several
-                    ' server rows match, the last one's values stay on the RDP row.
-                    If sServerIP.Contains(sStartOfIp) Then
+                    ' The server address must start with the prefix. When several server rows
+                    ' match, the last one's values stay on the RDP row.
+                    If sServerIP.StartsWith(sStartOfIp) Then
 
                         olItem_rdp.SubItems(ListCol_Rdp_List.City).Text = olItem_Server.SubItems(ListCol_SrvList.City).Text
                         olItem_rdp.SubItems(ListCol_Rdp_List.Country).Text = olItem_Server.SubItems(ListCol_SrvList.Country).Text
@@ -368,8 +368,7 @@ Partial Public Class frmSetupRouter
             If sMebers.Length >= 2 Then
                 sMebers = sMebers.Substring(0, sMebers.Length - 2)
             End If
-            Dim MyTip As ToolTip = New ToolTip
-            MyTip.SetToolTip(chkWanHasMembers, sMebers)
+            ToolTip1.SetToolTip(chkWanHasMembers, sMebers)
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "WanCheckMembers", ex.Message, Erl, "", False)
         Finally

@@ -182,9 +182,9 @@ Module modMikrotik
                     sReturn &= ":log info message=""System backup starting"";" & vbCrLf
                     sReturn &= vbCrLf
                     sReturn &= "# ftp configuration" & vbCrLf
-                    sReturn &= ":local backupftphost ""10.0.254.70""" & vbCrLf
-                    sReturn &= ":local backupftpuser ""Mikrotik_Backup""" & vbCrLf
-                    sReturn &= ":local backupftppassword ""FTP_PASSWORD""" & vbCrLf
+                    sReturn &= ":local backupftphost """ & GetSetting(My.Application.Info.AssemblyName, "Setting", "FtpServer", "") & """" & vbCrLf
+                    sReturn &= ":local backupftpuser """ & GetSetting(My.Application.Info.AssemblyName, "Setting", "FtpUser", "") & """" & vbCrLf
+                    sReturn &= ":local backupftppassword """ & GetSetting(My.Application.Info.AssemblyName, "Setting", "FtpPassword", "") & """" & vbCrLf
                     sReturn &= ":local backupftppath ""/Mikrotik_Backup""" & vbCrLf
                     sReturn &= vbCrLf
                     sReturn &= "# Set local variables" & vbCrLf
@@ -233,9 +233,9 @@ Module modMikrotik
                     sReturn &= ":log info message=""Script_Update_Address-List_Good-Places"";" & vbCrLf
                     sReturn &= vbCrLf
                     sReturn &= "#IP Address of router with existing address list(s)" & vbCrLf
-                    sReturn &= ":local UGPftphost ""10.0.254.70""" & vbCrLf
-                    sReturn &= ":local UGPftpuser ""Mikrotik_Backup""" & vbCrLf
-                    sReturn &= ":local UGPftppassword ""FTP_PASSWORD""" & vbCrLf
+                    sReturn &= ":local UGPftphost """ & GetSetting(My.Application.Info.AssemblyName, "Setting", "FtpServer", "") & """" & vbCrLf
+                    sReturn &= ":local UGPftpuser """ & GetSetting(My.Application.Info.AssemblyName, "Setting", "FtpUser", "") & """" & vbCrLf
+                    sReturn &= ":local UGPftppassword """ & GetSetting(My.Application.Info.AssemblyName, "Setting", "FtpPassword", "") & """" & vbCrLf
                     sReturn &= ":local UGPftppath ""/Mikrotik_Backup""" & vbCrLf
                     sReturn &= vbCrLf
                     sReturn &= ":local UGPimportFile Good-Places-List" & vbCrLf
@@ -372,8 +372,8 @@ Module modMikrotik
     End Function
 
     ''' <summary>
-    ''' An already open connection is reused as is. Otherwise one attempt is made with the fixed
-    ''' host and account in the call below, and any failure text comes back in sReturn.
+    ''' An already open connection is reused as is. Otherwise one attempt is made with the last
+    ''' connection's saved host, user and password, and any failure text comes back in sReturn.
     ''' </summary>
     Public Function ConnectedToRouter(ByRef MyConnection As ITikConnection, Optional ByRef sReturn As String = "") As Boolean
         ConnectedToRouter = False
@@ -381,7 +381,7 @@ Module modMikrotik
             If MyConnection.IsOpened Then
                 ConnectedToRouter = True
             Else
-                If ConnectToRouter(MyConnection, "10.0.254.1", "routeradmin", "ROUTER_PASSWORD", sReturn) Then ConnectedToRouter = True
+                If ConnectToRouter(MyConnection, GetSetting(My.Application.Info.AssemblyName, "Setting", "Host", ""), GetSetting(My.Application.Info.AssemblyName, "Setting", "User", ""), DecryptString(GetSetting(My.Application.Info.AssemblyName, "Setting", "Password", "")), sReturn) Then ConnectedToRouter = True
             End If
         Catch ex As Exception
             sReturn = ex.Message
@@ -837,6 +837,7 @@ Module modMikrotik
             If Mikrotik_Module = Mikrotik_Module_enum.users Then Return "/user/"
             If Mikrotik_Module = Mikrotik_Module_enum.IP_Firewall_AddressList Then Return "/ip/firewall/address-list/"
             If Mikrotik_Module = Mikrotik_Module_enum.interface_list Then Return "/interface/list/"
+            If Mikrotik_Module = Mikrotik_Module_enum.IP_Firewall_Raw Then Return "/ip/firewall/raw/"
             If Mikrotik_Module = Mikrotik_Module_enum.interface_list_member Then Return "/interface/list/member/"
 
         Catch ex As Exception
@@ -1124,18 +1125,18 @@ Module modMikrotik
             ElseIf Mikrotik_Module = Mikrotik_Module_enum.PPP_Profile Then
                 MyDataTable.Columns.Add(".id")
                 MyDataTable.Columns.Add("name")
-                MyDataTable.Columns.Add("local_address")
-                MyDataTable.Columns.Add("remote_address")
-                MyDataTable.Columns.Add("bridge_learning")
-                MyDataTable.Columns.Add("use_mpls")
-                MyDataTable.Columns.Add("use_compression")
-                MyDataTable.Columns.Add("use_encryption")
-                MyDataTable.Columns.Add("only_one")
-                MyDataTable.Columns.Add("hange_tcp_mss")
-                MyDataTable.Columns.Add("use_upnp")
-                MyDataTable.Columns.Add("address_list")
-                MyDataTable.Columns.Add("on_up")
-                MyDataTable.Columns.Add("on_down")
+                MyDataTable.Columns.Add("local-address")
+                MyDataTable.Columns.Add("remote-address")
+                MyDataTable.Columns.Add("bridge-learning")
+                MyDataTable.Columns.Add("use-mpls")
+                MyDataTable.Columns.Add("use-compression")
+                MyDataTable.Columns.Add("use-encryption")
+                MyDataTable.Columns.Add("only-one")
+                MyDataTable.Columns.Add("change-tcp-mss")
+                MyDataTable.Columns.Add("use-upnp")
+                MyDataTable.Columns.Add("address-list")
+                MyDataTable.Columns.Add("on-up")
+                MyDataTable.Columns.Add("on-down")
             ElseIf Mikrotik_Module = Mikrotik_Module_enum.System_Clock Then
                 MyDataTable.Columns.Add("time")
                 MyDataTable.Columns.Add("date")

@@ -67,11 +67,12 @@ Module modProgram
                 End
             Else
                 ' Blocks the calling thread until the launched program exits. If the elevation
-                ' prompt is declined, Process.Start throws, the empty Catch runs, and nothing is
+                ' prompt is declined, Process.Start throws, the Catch logs it, and nothing is
                 ' waited on.
                 proc.WaitForExit()
             End If
         Catch ex As Exception
+            WriteToErrorLog(msModuleName, "RunThisElevated", ex.Message, Erl, "", False)
         End Try
     End Sub
     Public Sub MouseWait(MyForm As Form)
@@ -86,6 +87,7 @@ Module modProgram
             ' Quotes are stripped so the adapter name cannot break out of its quoting. Shell waits
             ' up to 20 seconds with the window hidden.
             Call Shell("ipconfig /renew """ & Replace(sName, """", "") & """", AppWinStyle.Hide, True, 20000)
+            bReturn = True
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "ResetNic", ex.Message, Erl, "", False)
         End Try
@@ -104,7 +106,7 @@ Module modProgram
                 Else
                     ' With the default ValueIfNull of "", text that is not numeric yields 0.
                     ' Nothing always yields 0.
-                    If ValueIfNull <> "" Then dReturn = ValueIfNull
+                    If CStr(ValueIfNull) <> "" Then dReturn = ValueIfNull
                 End If
             End If
         Catch ex As Exception

@@ -79,9 +79,18 @@ Public Class ConnectionTabTests
             Assert.Equal(256, f.ProgressBarFreeMemory.Maximum)
             Assert.Equal(76, f.ProgressBarFreeMemory.Value)
             Assert.Equal(Color.LightPink, f.lblTimeOnMikrotik.BackColor)
+            ' West of UTC with daylight saving on: the router's gmt-offset already holds the DST hour.
+            oRouter.Command("/system/clock/set", "gmt-offset", "-04:00", "dst-active", "true")
             ClickOn(f.cmdFixClock)
             Assert.Equal(Color.LightGreen, f.lblTimeOnMikrotik.BackColor)
-            Assert.Equal(Now.ToUniversalTime.ToString("MMM/dd/yyyy", Globalization.CultureInfo.InvariantCulture).ToLower, oRouter.Print("/system/clock")(0)("date"))
+            Assert.Equal(Now.ToUniversalTime.AddHours(-4).ToString("MMM/dd/yyyy", Globalization.CultureInfo.InvariantCulture).ToLower, oRouter.Print("/system/clock")(0)("date"))
+
+            ' A click on Disconnect while the resources load waits until the load is done.
+            f.BeginInvoke(Sub() ClickOn(f.cmdDisConnect))
+            f.TimerResources.GetType.GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TimerResources, {EventArgs.Empty})
+            Assert.True(moConnection.IsOpened)
+            Application.DoEvents()
+            Assert.False(moConnection.IsOpened)
         End Using
     End Sub
 
@@ -163,36 +172,41 @@ Public Class ConnectionTabTests
                 Sub(d)
                     bOpened = d.txtOldInternal_IP.Text = "192.168.88.1" AndAlso d.txtIp_Address.Text = "bridge" AndAlso
                               d.txtPool.Text = "192.168.88.10-192.168.88.254" AndAlso d.txtDhcp_Network.Text = "192.168.88.0/24"
-                    d.txtNewInternal_IP.Text = "10.20.30.1"
+                    d.txtNewInternal_IP.Text = "10.20.30.254"
                     ClickOn(d.cmdInternalIPSet)
                 End Sub)
             ClickOn(f.cmdInternalIP_Change)
             Assert.True(bOpened)
             Dim oNetwork = oRouter.Print("/ip/dhcp-server/network")(0)
             Assert.Equal("10.20.30.0/24", oNetwork("address"))
-            Assert.Equal("10.20.30.1", oNetwork("gateway"))
-            Assert.Equal("10.20.30.1", oNetwork("dns-server"))
+            Assert.Equal("10.20.30.254", oNetwork("gateway"))
+            Assert.Equal("10.20.30.254", oNetwork("dns-server"))
             Assert.Equal("10.20.30.10-10.20.30.254", oRouter.Print("/ip/pool")(0)("ranges"))
             Dim oScript = oRouter.Print("/system/script", "name", "ChangeIpAddress").Single
-            Assert.Contains("address=10.20.30.1/24 [find address=""192.168.88.1/24""]", oScript("source"))
+            Assert.Contains("address=10.20.30.254/24 [find address=""192.168.88.1/24""]", oScript("source"))
             Assert.Equal("1", oScript("run-count"))
             Assert.False(Application.OpenForms.OfType(Of frmChangeIpAddress).Any(Function(d) d.Visible))
         End Using
     End Sub
 
     <Fact>
-    Public Sub ChangeInternalIP_RefusesAnInvalidAddress()
+    Public Sub ChangeInternalIP_RefusesAnInvalidAddress_AndStopsWhenTheRouterRefusesThePool()
         Using oRouter = RouterStandIn.Start()
             Dim f = ConnectProgram()
+            Dim sNetworkAfterInvalid As String = ""
             WhenDialogShows(Of frmChangeIpAddress)(
                 Sub(d)
                     d.txtNewInternal_IP.Text = "10.20.300.1"
                     ClickOn(d.cmdInternalIPSet)
+                    sNetworkAfterInvalid = oRouter.Print("/ip/dhcp-server/network")(0)("address")
+                    oRouter.Command("/ip/pool/remove", ".id", "*1")
+                    d.txtNewInternal_IP.Text = "10.20.30.1"
+                    ClickOn(d.cmdInternalIPSet)
                     d.Close()
                 End Sub)
             ClickOn(f.cmdInternalIP_Change)
-            Assert.Contains("Invalid IP address", DialogTexts)
-            Assert.Equal("192.168.88.0/24", oRouter.Print("/ip/dhcp-server/network")(0)("address"))
+            Assert.Equal({"Invalid IP address", "no such item"}, DialogTexts.ToArray)
+            Assert.Equal("192.168.88.0/24", sNetworkAfterInvalid)
             Assert.Empty(oRouter.Print("/system/script"))
         End Using
     End Sub

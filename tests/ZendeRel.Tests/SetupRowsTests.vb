@@ -12,6 +12,7 @@ Public Class SetupRowsTests
     <Fact>
     Public Sub ScriptRows_SetWritesScriptAndSchedules_RunRaisesRunCount()
         Using oRouter = RouterStandIn.Start()
+            SaveSetting("ZendeRel", "Setting", "FtpServer", "127.0.0.1")
             Dim f = ConnectProgram()
             Dim oRows = {New With {.Script = Script_enum.Auto_Upgrade_Firmware_Script, .cmdCheck = f.cmdAutoUpgrade_Check, .cmdSet = f.cmdAutoUpgrade_Set, .cmdRun = f.cmdAutoUpgrade_Run, .Label = f.Label_AutoUpgrade, .Schedules = 2},
                          New With {.Script = Script_enum.Script_Backup_And_FTP, .cmdCheck = f.cmdBackupAndFtp_Check, .cmdSet = f.cmdBackupAndFtp_Set, .cmdRun = f.cmdBackupAndFtp_Run, .Label = f.Label_BackupAndFtp, .Schedules = 1},
@@ -35,6 +36,8 @@ Public Class SetupRowsTests
                 Assert.Equal(Color.LightGreen, oRow.Label.BackColor)
                 Assert.Single(oRouter.Print("/system/script", "name", sName))
             Next
+
+            Assert.Contains(":local backupftphost ""127.0.0.1""", oRouter.Print("/system/script", "name", ReturnScriptName(Script_enum.Script_Backup_And_FTP)).Single()("source"))
 
             ClickOn(f.cmdBackup)
             Dim oBackup = oRouter.Print("/system/script", "name", "Script_Backup_To_Date_Now").Single()
