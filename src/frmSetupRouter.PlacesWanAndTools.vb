@@ -16,25 +16,20 @@ Partial Public Class frmSetupRouter
             Dim iRowCount As Integer = 0
             For Each olItem_Server As ListViewItem In lstServerList.Items
                 iRowCount += 1
-                ' Index 1 is ListCol_SrvList.Good; only rows marked "Bad" are pushed to the
-                ' router.
-                If olItem_Server.SubItems(1).Text = "Bad" Then
-                    Dim sIpAddress As String = olItem_Server.SubItems(3).Text
-                    ' Column 1 of lstBadPlaces is ListCol_Bad_List.IpAddress.
-                    If MyAddressInThisList(lstBadPlaces, 1, sIpAddress) = True Then
+                ' Only rows marked "Bad" are pushed to the router.
+                If olItem_Server.SubItems(ListCol_SrvList.Good).Text = "Bad" Then
+                    Dim sIpAddress As String = olItem_Server.SubItems(ListCol_SrvList.IpAddress).Text
+                    If MyAddressInThisList(lstBadPlaces, ListCol_Bad_List.IpAddress, sIpAddress) = True Then
 
                         SetStatus((iRowCount & "/" & lstServerList.Items.Count & ", " & "already in"), Color.Yellow)
                         Debug.Print("already in")
                     Else
-                        Dim sAddress As String = olItem_Server.SubItems(3).Text
-                        Dim X As Ip_Firewall_AddressList_Sctructure
-                        X = New Ip_Firewall_AddressList_Sctructure
-                        X.Address = sAddress
-                        ' Indices 8 and 9 are the server list's City and Country, so the router
-                        ' comment reads "City Country".
-                        X.Comment = olItem_Server.SubItems(8).Text & " " & olItem_Server.SubItems(9).Text
+                        Dim X As New Ip_Firewall_AddressList_Sctructure
+                        X.Address = sIpAddress
+                        ' The router comment reads "City Country".
+                        X.Comment = olItem_Server.SubItems(ListCol_SrvList.City).Text & " " & olItem_Server.SubItems(ListCol_SrvList.Country).Text
                         X.List = "Bad-Places"
-                        SetStatus((iRowCount & "/" & lstServerList.Items.Count & ", " & "Adding: " & sAddress & "..."), Color.Yellow)
+                        SetStatus((iRowCount & "/" & lstServerList.Items.Count & ", " & "Adding: " & sIpAddress & "..."), Color.Yellow)
                         ' lstBadPlaces is not reloaded inside this loop. An address listed twice
                         ' on the server reaches this call twice.
                         If InsertOrUpdateIpFirewallAddressListEntry(moConnection, X, "") = True Then
@@ -182,9 +177,9 @@ Partial Public Class frmSetupRouter
             'Loop trough rdp-list copy data from server list.
             For Each olItem_rdp As ListViewItem In lstRdpPlaces.Items
                 For Each olItem_Server As ListViewItem In lstServerList.Items
-                    Dim sStartOfIp As String = olItem_rdp.SubItems(1).Text
+                    Dim sStartOfIp As String = olItem_rdp.SubItems(ListCol_Rdp_List.IpAddress).Text
                     sStartOfIp = sStartOfIp.Substring(0, InStrRev(sStartOfIp, "."))
-                    Dim sServerIP As String = olItem_Server.SubItems(3).Text
+                    Dim sServerIP As String = olItem_Server.SubItems(ListCol_SrvList.IpAddress).Text
                     ' The server address must start with the prefix. When several server rows
                     ' match, the last one's values stay on the RDP row.
                     If sServerIP.StartsWith(sStartOfIp) Then
