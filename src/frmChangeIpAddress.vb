@@ -239,7 +239,7 @@ Public Class frmChangeIpAddress
 
 
             SetStatus("Reading IP Pool...", Color.Yellow)
-            Dim aTable As Object = New DataTable
+            Dim aTable As New DataTable
             MikrotikToDataTable(moConnection, aTable, Mikrotik_Module_Enum.IpPool)
 
             If aTable.Rows.Count > 0 Then
@@ -270,7 +270,7 @@ Public Class frmChangeIpAddress
 
 
             SetStatus("Reading DHCP...", Color.Yellow)
-            Dim aTable As Object = New DataTable
+            Dim aTable As New DataTable
             MikrotikToDataTable(moConnection, aTable, Mikrotik_Module_Enum.IP_DhcpServer_Network)
 
 
@@ -315,14 +315,11 @@ Public Class frmChangeIpAddress
             'Old
             Dim sOldIP As String = txtOldInternal_IP.Text
             Dim iIndex As Integer = InStrRev(txtOldInternal_IP.Text, ".")
-            Dim sOldSubnet As String = txtOldInternal_IP.Text.Substring(0, iIndex) & "0"
             Dim sOldPart As String = txtOldInternal_IP.Text.Substring(0, iIndex)
-            Dim sOldDhcp As String = txtOldInternal_IP.Text.Substring(0, iIndex) & "0/24"
             Dim sOldAddressSubnet As String = sOldIP & "/24"
             'New
             Dim sNewIP As String = txtNewInternal_IP.Text
             Dim iIndex2 As Integer = InStrRev(txtNewInternal_IP.Text, ".")
-            Dim sNewSubnet As String = txtNewInternal_IP.Text.Substring(0, iIndex2) & "0"
             Dim sNewPart As String = txtNewInternal_IP.Text.Substring(0, iIndex2)
             Dim sNewDhcp As String = txtNewInternal_IP.Text.Substring(0, iIndex2) & "0/24"
             Dim sNewAddressSubnet As String = sNewIP & "/24"
@@ -417,7 +414,6 @@ Public Class frmChangeIpAddress
 
         Try
 
-            Dim moConn As tik4net.ITikConnection = tik4net.ConnectionFactory.CreateConnection(TikConnectionType.Api_v2)
             ' The command is sent over the shared moConnection, and any error from it is
             ' discarded.
             Dim cmd1 As ITikCommand = moConnection.CreateCommandAndParameters("/system/script/run",

@@ -122,8 +122,7 @@ Partial Public Class frmSetupRouter
                         iMikrotik_Offset = Math.Abs(iMikrotik_Offset)
                     Else
                         If iMikrotik_Offset > 0 Then
-                            ' x - x - x is -x, e.g. 120 becomes -120.
-                            iMikrotik_Offset = iMikrotik_Offset - iMikrotik_Offset - iMikrotik_Offset
+                            iMikrotik_Offset = -iMikrotik_Offset
                         End If
                     End If
 
@@ -410,7 +409,7 @@ Partial Public Class frmSetupRouter
             pos = InStr(pos + 1, txtInternal_IP.Text, ".")
             Dim sIpPool As String = txtInternal_IP.Text.Substring(0, pos)
 
-            Dim oDataTable As Object = New DataTable
+            Dim oDataTable As New DataTable
             MikrotikToDataTable(MyConnection, oDataTable, Mikrotik_Module_enum.IpPool)
             If oDataTable.Rows.Count > 0 Then
                 For Each oRow As DataRow In oDataTable.Rows

@@ -22,9 +22,7 @@ Module modINI
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     Public Sub WriteIni(ByVal Section As String, ByVal ParamName As String, ByVal ParamVal As String)
-        Dim result As Integer
-
-        result = WritePrivateProfileString(Section, ParamName, ParamVal, gsIniFilePath)
+        WritePrivateProfileString(Section, ParamName, ParamVal, gsIniFilePath)
     End Sub
 
     Public Function ReadIni(ByVal Section As String, ByVal ParamName As String, ByVal ParamDefault As String) As String
@@ -41,9 +39,7 @@ Module modINI
     End Function
 
     Public Sub WriteToMyINI(ByVal Section As String, ByVal ParamName As String, ByVal ParamVal As String)
-        Dim result As Integer
-
-        result = WritePrivateProfileString(Section, ParamName, ParamVal, gsSecurityFile)
+        WritePrivateProfileString(Section, ParamName, ParamVal, gsSecurityFile)
     End Sub
 
     Public Function ReadFromMyINI(ByVal Section As String, ByVal ParamName As String, ByVal ParamDefault As String) As String
@@ -57,9 +53,7 @@ Module modINI
     End Function
 
     Public Sub WriteIniWithPath(ByVal Section As String, ByVal ParamName As String, ByVal ParamVal As String, ByVal sPath As String)
-        Dim result As Integer
-
-        result = WritePrivateProfileString(Section, ParamName, ParamVal, sPath)
+        WritePrivateProfileString(Section, ParamName, ParamVal, sPath)
     End Sub
 
     Public Function ReadIniWithPath(ByVal Section As String, ByVal ParamName As String, ByVal ParamDefault As String, ByVal sPath As String) As String

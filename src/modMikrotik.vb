@@ -956,7 +956,7 @@ Module modMikrotik
         oListToStructure = False
 
         Try
-            Select Case MyStructure.GetType().Name.ToString
+            Select Case MyStructure.GetType().Name
 
                 Case "PPP_Secret_Structure"
                     AddValueIfGood(MyStructure.id, ".id", ListRow)
@@ -1034,7 +1034,7 @@ Module modMikrotik
         Try
             MyDataTable.Columns.Clear()
             For Each rec As System.Collections.Generic.KeyValuePair(Of String, String) In OneRow.Words
-                Dim MyColumn = MyDataTable.Columns.Add(rec.Key)
+                MyDataTable.Columns.Add(rec.Key)
             Next
         Catch ex As Exception
             Call WriteToErrorLog(msModuleName, "AddColumsToDataTable", ex.Message, Erl, "", False)
@@ -1339,7 +1339,6 @@ Module modMikrotik
         UpdateIpServiceEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             ' Only address, disabled and '.id' are sent. Name and port in the structure are not
             ' changed by this call.
             MyCommand = MyConnection.CreateCommandAndParameters("/ip/service/set", "address", MyStructure.address, "disabled", MyStructure.disabled, ".id", MyStructure.id)
@@ -1355,7 +1354,6 @@ Module modMikrotik
         InsertOrUpdateScriptEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             ' Only Nothing marks a new script. An empty-string id is sent to set as '.id'.
             If MyStructure.id Is Nothing Then
                 MyCommand = MyConnection.CreateCommandAndParameters("/system/script/add", "name", MyStructure.name, "source", MyStructure.source, "comment", MyStructure.Comment)
@@ -1393,7 +1391,6 @@ Module modMikrotik
         SetIdentity = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             ' Identity is a single record, so set takes no '.id'.
             MyCommand = MyConnection.CreateCommandAndParameters("/system/identity/set", "name", sName)
             MyCommand.ExecuteNonQuery()
@@ -1407,7 +1404,6 @@ Module modMikrotik
     Public Function EnableDisableEntry(ByRef MyConnection As ITikConnection, MyModule As Mikrotik_Module_enum, sID As String, bDoEnable As Boolean) As Boolean
         EnableDisableEntry = False
         Try
-            Dim iloop As Integer = -1
             Dim MyCmd As ITikCommand
             ' ReturnPath with DoPrint False gives the module's set command. bDoEnable True sends
             ' disabled=false. Any exception, including one from an empty path, makes the call
@@ -1416,7 +1412,6 @@ Module modMikrotik
             MyCmd.ExecuteNonQuery()
             Return True
         Catch ex As Exception
-            Dim sReturn = ex.Message
             Call WriteToErrorLog(msModuleName, "EnableDisableEntry", ex.Message, Erl, "", False)
         End Try
     End Function
@@ -1425,7 +1420,6 @@ Module modMikrotik
         InsertOrUpdateIpPoolEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             ' Only Nothing marks a new pool.
             If MyStructure.id Is Nothing Then
                 MyCommand = MyConnection.CreateCommandAndParameters("/ip/pool/add", "name", MyStructure.name, "ranges", MyStructure.ranges, "comment", MyStructure.comment)
@@ -1445,7 +1439,6 @@ Module modMikrotik
         InsertOrUpdateUserEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             If MyStructure.id Is Nothing Then
                 MyCommand = MyConnection.CreateCommandAndParameters("/user/add", "name", MyStructure.name, "group", MyStructure.group, "comment", "Double Bang", "password", MyStructure.password)
             Else
@@ -1465,7 +1458,6 @@ Module modMikrotik
         RemoveUserEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             MyCommand = MyConnection.CreateCommandAndParameters("/user/remove", ".id", sID)
             MyCommand.ExecuteNonQuery()
             Return True
@@ -1525,8 +1517,8 @@ Module modMikrotik
             Dim Fields() = ObjType.GetFields()
             For i = 0 To Fields.Length - 1
                 If Fields(i).GetValue(MyStructure) Is Nothing Then
-                ElseIf Fields(i).GetValue(MyStructure).ToString = "" And Fields(i).name.ToString = "id" Then
-                ElseIf Fields(i).name.ToString = "run_count" Then
+                ElseIf Fields(i).GetValue(MyStructure).ToString = "" And Fields(i).name = "id" Then
+                ElseIf Fields(i).name = "run_count" Then
                 Else
                     ' Value-type fields are never Nothing, so they always reach this line.
                     ' Ip_Service_Structure.port is therefore always sent, as '0' when it was never
@@ -1545,7 +1537,6 @@ Module modMikrotik
         InsertOrUpdateIpFirewallAddressListEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             Dim MyArray(0) As String
             If StructureToStringArray(MyStructure, MyArray) Then
             Else
@@ -1576,7 +1567,6 @@ Module modMikrotik
         InsertOrUpdateIpFirewallFilterEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             Dim MyArray(0) As String
             If StructureToStringArray(MyStructure, MyArray) Then
             Else
@@ -1607,7 +1597,6 @@ Module modMikrotik
         InsertOrUpdateIpFirewallRawEntry = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             Dim MyArray(0) As String
             If StructureToStringArray(MyStructure, MyArray) Then
             Else
@@ -1637,7 +1626,6 @@ Module modMikrotik
         InsertOrUpdateIpFirewallFilterEntryOld = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             If MyStructure.id Is Nothing Then
                 ' Lists each attribute by name instead of building the array by reflection.
                 ' dst_address_list and address_list are not among those sent.
@@ -1711,7 +1699,6 @@ Module modMikrotik
     Public Function Run_My_Script(ByRef MyConnection As ITikConnection, sScriptID As String) As Boolean
         Run_My_Script = False
         Try
-            Dim sReturn As String = Nothing
             Dim MyCommand As ITikCommand
             ' The script is run by its '.id', not by its name.
             MyCommand = MyConnection.CreateCommandAndParameters("/system/script/run", ".id", sScriptID)
@@ -1729,7 +1716,6 @@ Module modMikrotik
 
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             Dim MyVariables As String() = New String(0) {}
             Dim MyResults As System.Collections.Generic.IEnumerable(Of ITikReSentence)
 
@@ -1780,7 +1766,6 @@ Module modMikrotik
         WriteToMikrotik = False
         Try
             Dim MyCommand As ITikCommand
-            Dim iloop As Integer = -1
             Dim MyVariables As String() = New String(0) {}
             If StructureToStringArray(MyStructure, MyVariables) Then
             Else

@@ -28,16 +28,14 @@ Module modPasswordGenerator
             Dim selectedNumber As Int32
             Dim randomBytes(3) As Byte
 
-            Dim selectedString As String = ""
             For i As Integer = 0 To iLenght
                 random.GetBytes(randomBytes)
                 ' Four random bytes as a UInt32, reduced modulo the pool size of 62 (10 + 26 + 26)
                 ' to pick an index.
                 selectedNumber = CInt(BitConverter.ToUInt32(randomBytes, 0) Mod CUInt(allowableChars.Count))
                 password.Append(Chr(allowableChars(selectedNumber)))
-                selectedString = password.ToString
             Next i
-            sReturn = selectedString
+            sReturn = password.ToString
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "GeneratePassword", ex.Message, Erl, "", False)
         End Try

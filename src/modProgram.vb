@@ -13,8 +13,7 @@ Module modProgram
         Dim sReturn As String = ""
         Try
             Dim encrypt = New Crypt_class(sEncryptionKey)
-            Dim sEncrypted As String = encrypt.EncryptData(sStringToEncrypt)
-            sReturn = sEncrypted
+            sReturn = encrypt.EncryptData(sStringToEncrypt)
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "EncryptString", ex.Message, Erl, "", False)
         End Try
@@ -23,15 +22,13 @@ Module modProgram
     Public Function DecryptString(sStringToDecrypt As String) As String
         Dim sReturn As String = ""
         Try
-            Dim temp As String = sStringToDecrypt
             ' In VB, Nothing compares equal to String.Empty, so both Nothing and "" come back
             ' unchanged and never reach Crypt_class.
-            If temp = String.Empty Then
-                sReturn = temp
+            If sStringToDecrypt = String.Empty Then
+                sReturn = sStringToDecrypt
             Else
                 Dim decrypt = New Crypt_class(sEncryptionKey)
-                Dim sDecrypted As String = decrypt.DecryptData(temp)
-                sReturn = sDecrypted
+                sReturn = decrypt.DecryptData(sStringToDecrypt)
             End If
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "DecryptString", ex.Message, Erl, "", False)
@@ -157,7 +154,7 @@ Module modProgram
             Dim iNumberOfNewIDsNecessary As Integer
             ' A GUID without dashes has 32 characters, for example 40 needs 40 \ 32 + 1 = 2 GUIDs,
             ' or 64 characters, before trimming.
-            If iLength <= 32 Then iNumberOfNewIDsNecessary = 1 Else iNumberOfNewIDsNecessary = CInt(iLength \ 32) + 1
+            If iLength <= 32 Then iNumberOfNewIDsNecessary = 1 Else iNumberOfNewIDsNecessary = iLength \ 32 + 1
             For i As Integer = 1 To iNumberOfNewIDsNecessary
                 ' loop to get enough guid characters for our length 
                 sTempGuid &= System.Guid.NewGuid.ToString
