@@ -82,7 +82,7 @@ Public Class frmChangeIpAddress
         ' time.
         ClearControls()
         ReadNic()
-        NetworkRead_Click()
+        NetworkRead()
         ReadIpPool()
         ReadDhcpNetwork()
         txtNewInternal_IP.Focus()
@@ -207,7 +207,7 @@ Public Class frmChangeIpAddress
     Private Sub GetNetworkCards()
 
     End Sub
-    Private Sub NetworkRead_Click()
+    Private Sub NetworkRead()
 
         Try
 
@@ -231,7 +231,7 @@ Public Class frmChangeIpAddress
             End If
 
         Catch ex As Exception
-            modError.WriteToErrorLog(msModuleName, "NetworkRead_Click", ex.Message, Erl, "", False)
+            modError.WriteToErrorLog(msModuleName, "NetworkRead", ex.Message, Erl, "", False)
         End Try
     End Sub
     Private Sub ReadIpPool()

@@ -182,7 +182,7 @@ Partial Public Class frmMainForm
     ''' The internal IP first, since the DHCP pool is found by its prefix.
     ''' </summary>
     Private Sub NetworkRead()
-        frmSetupRouter.NetworkRead_Click(Me, moConnection, txtInternal_IP)
+        frmSetupRouter.NetworkRead(Me, moConnection, txtInternal_IP)
         frmSetupRouter.ReadIpPool(Me, moConnection, txtInternal_IP, txtDhcpStart, txtDhcpStop)
     End Sub
 

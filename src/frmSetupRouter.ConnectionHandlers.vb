@@ -20,7 +20,7 @@ Partial Public Class frmSetupRouter
                 lblConnection.BackColor = Color.LightGreen
                 IdentityRead()
                 InternetRead()
-                NetworkRead_Click()
+                NetworkRead()
                 ReadIpPool()
                 ReadResources()
                 SetStatus("Done")
@@ -133,7 +133,7 @@ Partial Public Class frmSetupRouter
     End Function
 
     Private Sub cmdInternalIP_Get_Click(sender As Object, e As EventArgs) Handles cmdInternalIP_Get.Click
-        NetworkRead_Click()
+        NetworkRead()
         SetStatus("Done")
     End Sub
 
@@ -183,7 +183,7 @@ Partial Public Class frmSetupRouter
             Using oForm As New frmChangeIpAddress
                 If oForm.LoadTheForm(txtInternal_IP.Text, Me, sNewIP, sNIC) Then
                     ResetNic(sNIC)
-                    NetworkRead_Click()
+                    NetworkRead()
                     ReadIpPool()
                     SetStatus("Done")
                 End If

@@ -353,15 +353,15 @@ Partial Public Class frmSetupRouter
         SetStatus("Done")
     End Sub
 
-    Private Function NetworkRead_Click() As Boolean
-        Return NetworkRead_Click(Me, moConnection, txtInternal_IP)
+    Private Function NetworkRead() As Boolean
+        Return NetworkRead(Me, moConnection, txtInternal_IP)
     End Function
 
     ''' <summary>
     ''' Shared with frmMainForm, which passes its own connection and box.
     ''' </summary>
-    Public Shared Function NetworkRead_Click(MyForm As Object, MyConnection As ITikConnection, txtInternal_IP As TextBox) As Boolean
-        NetworkRead_Click = False
+    Public Shared Function NetworkRead(MyForm As Object, MyConnection As ITikConnection, txtInternal_IP As TextBox) As Boolean
+        NetworkRead = False
         Try
             If MyConnection.IsOpened Then
                 MyForm.SetStatus("Reading Internal Network...", Color.Yellow)
@@ -383,14 +383,14 @@ Partial Public Class frmSetupRouter
                 If txtInternal_IP.Text = "192.168.88.1" Or txtInternal_IP.Text.Trim = "" Then
                     txtInternal_IP.BackColor = Color.LightPink
                 Else
-                    NetworkRead_Click = True
+                    NetworkRead = True
                     txtInternal_IP.BackColor = Color.LightGreen
                 End If
             Else
                 txtInternal_IP.BackColor = SystemColors.Control
             End If
         Catch ex As Exception
-            WriteToErrorLog(MyForm.GetType.Name, "NetworkRead_Click", ex.Message, Erl, "", False)
+            WriteToErrorLog(MyForm.GetType.Name, "NetworkRead", ex.Message, Erl, "", False)
         End Try
     End Function
 

@@ -24,7 +24,7 @@ Partial Public Class frmSetupRouter
     Private bFirewallFilterAcceptLocalLoopback As Boolean = False
     Private bFirewallFilterDropNotFromLAN As Boolean = False
     Private bFirewallFilterAcceptInIpSec As Boolean = False
-    Private bFirewallFilterAcceotOutIpSec As Boolean = False
+    Private bFirewallFilterAcceptOutIpSec As Boolean = False
     Private bFirewallFilterFastTrack As Boolean = False
     Private bFirewallFilterAcceptEstablished As Boolean = False
     Private bFirewallFilterDropForwardInvalid As Boolean = False

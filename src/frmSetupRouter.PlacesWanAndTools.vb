@@ -341,7 +341,7 @@ Partial Public Class frmSetupRouter
             chkWanHasMembers.Checked = False
             chkWanHasMembers.BackColor = Color.LightPink
             Dim mdTable As New DataTable
-            Dim sMebers As String = ""
+            Dim sMembers As String = ""
             MikrotikToDataTable(moConnection, mdTable, Mikrotik_Module_enum.interface_list_member)
 
             For Each row As DataRow In mdTable.Rows
@@ -352,7 +352,7 @@ Partial Public Class frmSetupRouter
                         iCt += 1
                         ' With several members, Tag ends up holding the .id of the last one.
                         chkWanHasMembers.Tag = row(".id").ToString
-                        sMebers &= row("interface").ToString & ", "
+                        sMembers &= row("interface").ToString & ", "
                         chkWanHasMembers.Checked = True
                         chkWanHasMembers.BackColor = Color.LightGreen
                     End If
@@ -360,10 +360,10 @@ Partial Public Class frmSetupRouter
                 End If
             Next
             ' This drops the trailing ", ": "ether1, ether2, " becomes "ether1, ether2".
-            If sMebers.Length >= 2 Then
-                sMebers = sMebers.Substring(0, sMebers.Length - 2)
+            If sMembers.Length >= 2 Then
+                sMembers = sMembers.Substring(0, sMembers.Length - 2)
             End If
-            ToolTip1.SetToolTip(chkWanHasMembers, sMebers)
+            ToolTip1.SetToolTip(chkWanHasMembers, sMembers)
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "WanCheckMembers", ex.Message, Erl, "", False)
         Finally
@@ -405,7 +405,7 @@ Partial Public Class frmSetupRouter
         End If
     End Sub
 
-    Private Sub chkWanCheckMembers_Click(sender As Object, e As EventArgs) Handles cmdWanCheckMembers.Click
+    Private Sub cmdWanCheckMembers_Click(sender As Object, e As EventArgs) Handles cmdWanCheckMembers.Click
         If WanCheckMembers() Then
 
         End If

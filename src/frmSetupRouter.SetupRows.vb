@@ -244,7 +244,7 @@ Partial Public Class frmSetupRouter
             bFirewallFilterAcceptLocalLoopback = bFound(3)
             bFirewallFilterDropNotFromLAN = bFound(4)
             bFirewallFilterAcceptInIpSec = bFound(5)
-            bFirewallFilterAcceotOutIpSec = bFound(6)
+            bFirewallFilterAcceptOutIpSec = bFound(6)
             bFirewallFilterFastTrack = bFound(7)
             bFirewallFilterAcceptEstablished = bFound(8)
             bFirewallFilterDropForwardInvalid = bFound(9)
@@ -267,7 +267,7 @@ Partial Public Class frmSetupRouter
             FirewallRules_Check()
             SetStatus("Setting Firewall Rules...", Color.Yellow)
             Dim bHave() As Boolean = {bFirewallFilterAcceptEstablish, bFirewallFilterDropInputInvalid, bFirewallFilterAcceptICMP, bFirewallFilterAcceptLocalLoopback,
-                                      bFirewallFilterDropNotFromLAN, bFirewallFilterAcceptInIpSec, bFirewallFilterAcceotOutIpSec, bFirewallFilterFastTrack,
+                                      bFirewallFilterDropNotFromLAN, bFirewallFilterAcceptInIpSec, bFirewallFilterAcceptOutIpSec, bFirewallFilterFastTrack,
                                       bFirewallFilterAcceptEstablished, bFirewallFilterDropForwardInvalid, bFirewallFilterDropWanNotDstNat}
             Dim sErr As String = ""
             If AddMissingEntries(Mikrotik_Module_enum.IP_Firewall_Filter, FirewallFilterRules(), bHave, sErr) = False Then MsgBox(sErr)

@@ -6,7 +6,7 @@ Module modError
     ''' Returns True only when the entry reached the log file. Any failure is caught and reported as
     ''' False, never thrown.
     ''' </summary>
-    Public Function WriteToErrorLog(ByVal sModulemName As String, ByVal sRoutine As String, _
+    Public Function WriteToErrorLog(ByVal sModuleName As String, ByVal sRoutine As String, _
                                     ByVal sText As String, Optional ByVal ERL As Long = 0, _
                                     Optional ByVal ErrorLogFile As String = "", Optional ByVal DisplayInMessageBox As Boolean = False) As Boolean
 
@@ -18,7 +18,7 @@ Module modError
             Dim sErr As String = ""
 
             sErr = sErr & "Date/Time: " & Format(Now, "yyyy-MM-dd HH:mm:ss") & vbNewLine        'Current Date & time.
-            sErr = sErr & "Module Name: " & sModulemName & vbNewLine
+            sErr = sErr & "Module Name: " & sModuleName & vbNewLine
             sErr = sErr & "Routine: " & sRoutine & vbNewLine
             sErr = sErr & "Line Number: " & ERL & vbNewLine
             sErr = sErr & "Message: " & sText & vbNewLine

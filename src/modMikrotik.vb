@@ -1029,8 +1029,8 @@ Module modMikrotik
     ''' Drops all existing columns and adds one per word of the given reply row, in that row's
     ''' order.
     ''' </summary>
-    Private Function AddColumsToDataTable1(ByRef MyDataTable As DataTable, OneRow As ITikReSentence) As Boolean
-        AddColumsToDataTable1 = False
+    Private Function AddColumsToDataTableFromRow(ByRef MyDataTable As DataTable, OneRow As ITikReSentence) As Boolean
+        AddColumsToDataTableFromRow = False
         Try
             MyDataTable.Columns.Clear()
             For Each rec As System.Collections.Generic.KeyValuePair(Of String, String) In OneRow.Words
@@ -1736,8 +1736,8 @@ Module modMikrotik
                                     ' has its last dot at position 6, giving 'a.b.c.'. The prefix
                                     ' is matched against the text form of the whole reply row, and
                                     ' the first row containing it wins.
-                                    Dim test = MyStructure.src_address.ToString.Substring(0, InStrRev(MyStructure.src_address.ToString, "."))
-                                    If OneResult.ToString.Contains(test) Then
+                                    Dim sPrefix = MyStructure.src_address.ToString.Substring(0, InStrRev(MyStructure.src_address.ToString, "."))
+                                    If OneResult.ToString.Contains(sPrefix) Then
                                         GetIDFromSctructure = OneResult.GetId
                                         Exit For
                                     End If

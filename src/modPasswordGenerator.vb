@@ -5,10 +5,10 @@ Module modPasswordGenerator
     Private msModuleName As String = "modPasswordGenerator"
 
     ''' <summary>
-    ''' Builds the password from 0-9, a-z and A-Z. The loop runs 0 To iLenght inclusive, so the
+    ''' Builds the password from 0-9, a-z and A-Z. The loop runs 0 To iLength inclusive, so the
     ''' default of 9 gives 10 characters. Returns "" on failure.
     ''' </summary>
-    Public Function GeneratePassword(Optional ByVal iLenght As Integer = 9) As String
+    Public Function GeneratePassword(Optional ByVal iLength As Integer = 9) As String
         Dim sReturn As String = ""
 
         Try
@@ -28,7 +28,7 @@ Module modPasswordGenerator
             Dim selectedNumber As Int32
             Dim randomBytes(3) As Byte
 
-            For i As Integer = 0 To iLenght
+            For i As Integer = 0 To iLength
                 random.GetBytes(randomBytes)
                 ' Four random bytes as a UInt32, reduced modulo the pool size of 62 (10 + 26 + 26)
                 ' to pick an index.
