@@ -3,7 +3,7 @@ Imports MySqlConnector
 Imports ZendeRel.Helpers.Db
 
 ''' <summary>
-''' Issue 4: the address lists (Bad-Places, RDP places) against the router stand-in, and the list
+''' The address lists (Bad-Places, RDP places) against the router stand-in, and the list
 ''' kept on the server (MariaDB, reached through the Db module's settings).
 ''' </summary>
 Public Class AddressListTests

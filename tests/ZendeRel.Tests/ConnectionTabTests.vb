@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 2: the start of the program and the main window's connection tab, against the router
+''' The start of the program and the main window's connection tab, against the router
 ''' stand-in.
 ''' </summary>
 Public Class ConnectionTabTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 6: the IP information lookup and the update download, against the web stand-in.
+''' The IP information lookup and the update download, against the web stand-in.
 ''' </summary>
 Public Class IpInfoAndUpdateTests
 

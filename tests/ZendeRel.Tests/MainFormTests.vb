@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 7: frmMainForm, opened from the main window's menu, against the router stand-in.
+''' frmMainForm, opened from the main window's menu, against the router stand-in.
 ''' </summary>
 Public Class MainFormTests
 

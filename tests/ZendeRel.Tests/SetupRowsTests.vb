@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 3: the main window's set-up rows (Check, Set, Run), Check all / Set all, and a Set the
+''' The main window's set-up rows (Check, Set, Run), Check all / Set all, and a Set the
 ''' router refuses, against the router stand-in.
 ''' </summary>
 Public Class SetupRowsTests
